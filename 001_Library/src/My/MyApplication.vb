@@ -34,8 +34,8 @@ Namespace My
             ' Check the database version, and stop if incompatible.
             dbaVersion = Trim$(GetSystemValue("DatabaseVersion"))
             ' Val reads only the leading number, so an empty or non-numeric value gives 0 and
-            ' stops here. CInt rounds, so "0.6" becomes 1 and passes.
-            If CInt(Val(dbaVersion)) < 1 Then
+            ' stops here, as does a fraction below 1 such as "0.6".
+            If Val(dbaVersion) < 1 Then
                 MsgBox("The program cannot continue due to an " & _
                        "incompatible database. Current database version is '" & _
                        dbaVersion & "'; minimum acceptable version is '" & _
