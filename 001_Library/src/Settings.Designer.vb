@@ -175,7 +175,7 @@ Friend NotInheritable Class Settings
 
     <Global.System.Configuration.UserScopedSettingAttribute(), _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-     Global.System.Configuration.DefaultSettingValueAttribute("")> _
+     Global.System.Configuration.DefaultSettingValueAttribute("Server=localhost;Database=Library;User ID=library;Password=library")> _
     Public Property DBConnection() As String
         Get
             Return CType(Me("DBConnection"), String)
