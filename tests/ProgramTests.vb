@@ -70,9 +70,10 @@ Public Class ProgramTests
         Try
             RefreshHolidays()
             RefreshHolidays()
-            Assert.Equal({thisYear}, Holidays)
+            Assert.Single(Holidays, thisYear)
+            Assert.DoesNotContain(thisYear.AddYears(-1), Holidays)
         Finally
-            Execute("DELETE FROM Holidays")
+            Execute("DELETE FROM Holidays WHERE HolidayDate IN (@0, @1)", thisYear, thisYear.AddYears(-1))
         End Try
     End Sub
 
