@@ -16,30 +16,39 @@ Public Class DataLayerTests
             .QCodeMediaType = New QCodeMediaType With {.FullName = "Book", .CheckoutDays = 14, .DailyFine = 0.25D}}
         item.QItemAuthors.Add(New QItemAuthor With {.QAuthor = New QAuthor With {.LastName = "Tripper"}, .Sequence = 1})
         item.QItemCopies.Add(New QItemCopy With {.CopyNumber = 1, .Barcode = "RT-1"})
-        Using db As LibraryDataContext = OpenContext()
-            db.QNamedItems.InsertOnSubmit(item)
-            db.SubmitChanges()
-        End Using
-        Assert.NotEqual(0L, item.ID)
-        Assert.NotEqual(0L, item.QItemCopies.Single().ID)
+        Try
+            Using db As LibraryDataContext = OpenContext()
+                db.QNamedItems.InsertOnSubmit(item)
+                db.SubmitChanges()
+            End Using
+            Assert.NotEqual(0L, item.ID)
+            Assert.NotEqual(0L, item.QItemCopies.Single().ID)
 
-        Using db As LibraryDataContext = OpenContext()
-            Dim found As QNamedItem = db.QNamedItems.Single(Function(i) i.ID = item.ID)
-            Assert.Equal(item.QPublisher.ID, found.QPublisher.ID)
-            Assert.Equal("Trip Press", found.QPublisher.FullName)
-            Assert.Equal(0.25D, found.QCodeMediaType.DailyFine)
-            Assert.Equal(item.QItemAuthors.Single().AuthorID, found.QItemAuthors.Single().QAuthor.ID)
-            Assert.Equal("RT-1", found.QItemCopies.Single().Barcode)
-            found.Title = "Round Trip, Changed"
-            db.QItemCopies.DeleteOnSubmit(found.QItemCopies.Single())
-            db.SubmitChanges()
-        End Using
+            Using db As LibraryDataContext = OpenContext()
+                Dim found As QNamedItem = db.QNamedItems.Single(Function(i) i.ID = item.ID)
+                Assert.Equal(item.QPublisher.ID, found.QPublisher.ID)
+                Assert.Equal("Trip Press", found.QPublisher.FullName)
+                Assert.Equal(0.25D, found.QCodeMediaType.DailyFine)
+                Assert.Equal(item.QItemAuthors.Single().AuthorID, found.QItemAuthors.Single().QAuthor.ID)
+                Assert.Equal("RT-1", found.QItemCopies.Single().Barcode)
+                found.Title = "Round Trip, Changed"
+                db.QItemCopies.DeleteOnSubmit(found.QItemCopies.Single())
+                db.SubmitChanges()
+            End Using
 
-        Using db As LibraryDataContext = OpenContext()
-            Dim found As QNamedItem = db.QNamedItems.Single(Function(i) i.ID = item.ID)
-            Assert.Equal("Round Trip, Changed", found.Title)
-            Assert.Empty(found.QItemCopies)
-        End Using
+            Using db As LibraryDataContext = OpenContext()
+                Dim found As QNamedItem = db.QNamedItems.Single(Function(i) i.ID = item.ID)
+                Assert.Equal("Round Trip, Changed", found.Title)
+                Assert.Empty(found.QItemCopies)
+            End Using
+        Finally
+            Using db As LibraryDataContext = OpenContext()
+                db.ExecuteCommand("DELETE FROM ItemAuthor WHERE ItemID = {0}; DELETE FROM ItemCopy WHERE ItemID = {0}; " & _
+                    "DELETE FROM NamedItem WHERE ID = {0}; DELETE FROM Author WHERE ID = {1}; " & _
+                    "DELETE FROM Publisher WHERE ID = {2}; DELETE FROM CodeMediaType WHERE ID = {3}", _
+                    item.ID, item.QItemAuthors.Single().AuthorID, item.QPublisher.ID, item.QCodeMediaType.ID)
+            End Using
+        End Try
     End Sub
 
     <Fact>
