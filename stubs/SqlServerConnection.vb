@@ -25,6 +25,11 @@ Public Class SqlServerConnection
         inner.Close()
     End Sub
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then inner.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Public Overrides Property ConnectionString As String
         Get
             Return inner.ConnectionString
@@ -187,6 +192,7 @@ Public Class SqlServerCommand
     End Sub
 
     Public Overrides Sub Prepare()
+        PassOn()
         inner.Prepare()
     End Sub
 
