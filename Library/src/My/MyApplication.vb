@@ -38,8 +38,7 @@ Namespace My
             If Val(dbaVersion) < 1 Then
                 MsgBox("The program cannot continue due to an " & _
                        "incompatible database. Current database version is '" & _
-                       dbaVersion & "'; minimum acceptable version is '" & _
-                       CStr(1) & "'.", Critical, "The Library Project")
+                       dbaVersion & "'; minimum acceptable version is '1'.", Critical, ProgramTitle)
                 CleanUpProgram()
                 HideSplashScreen()
                 e.Cancel = True
