@@ -2,15 +2,15 @@ Imports System.ComponentModel
 Imports System.Data.Linq
 Imports System.Data.Linq.Mapping
 
+''' <summary>
+''' Entity for one catalogue item row in dbo.NamedItem. Every setter raises PropertyChanging
+''' before writing its field and PropertyChanged after, and only when the value differs, so the
+''' data layer sees exactly the columns that changed.
+''' </summary>
 <TableAttribute(Name:="dbo.NamedItem")> _
 Partial Public Class QNamedItem
     Implements INotifyPropertyChanging, INotifyPropertyChanged
 
-    ''' <summary>
-    ''' Entity for one catalogue item row in dbo.NamedItem. Every setter raises PropertyChanging
-    ''' before writing its field and PropertyChanged after, and only when the value differs, so the
-    ''' data layer sees exactly the columns that changed.
-    ''' </summary>
     Private _ID As Long
     Private _Title As String
     Private _Subtitle As String

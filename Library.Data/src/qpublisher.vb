@@ -2,14 +2,14 @@ Imports System.ComponentModel
 Imports System.Data.Linq
 Imports System.Data.Linq.Mapping
 
+''' <summary>
+''' Entity for one row of dbo.Publisher. Items are linked through their nullable Publisher key,
+''' so an item may have no publisher.
+''' </summary>
 <TableAttribute(Name:="dbo.Publisher")> _
 Partial Public Class QPublisher
     Implements INotifyPropertyChanging, INotifyPropertyChanged
 
-    ''' <summary>
-    ''' Entity for one row of dbo.Publisher. Items are linked through their nullable Publisher key,
-    ''' so an item may have no publisher.
-    ''' </summary>
     Private _ID As Long
     Private _FullName As String
     Private _WebSite As String

@@ -2,14 +2,14 @@ Imports System.ComponentModel
 Imports System.Data.Linq
 Imports System.Data.Linq.Mapping
 
+''' <summary>
+''' Entity for one row of dbo.Subject. Items reach a subject only through QItemSubject rows,
+''' matched on their SubjectID.
+''' </summary>
 <TableAttribute(Name:="dbo.Subject")> _
 Partial Public Class QSubject
     Implements INotifyPropertyChanging, INotifyPropertyChanged
 
-    ''' <summary>
-    ''' Entity for one row of dbo.Subject. Items reach a subject only through QItemSubject rows,
-    ''' matched on their SubjectID.
-    ''' </summary>
     Private _ID As Long
     Private _FullName As String
     Private _QItemSubjects As EntitySet(Of QItemSubject)
